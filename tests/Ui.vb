@@ -20,7 +20,7 @@ Friend Module Ui
     Private ReadOnly Answered As New HashSet(Of Form)
     ''' <summary>A control made on the program's thread before it starts, to run steps there.</summary>
     Private Marshal As Control
-    Private WaitedTicks As Integer
+    Private WaitedChecks As Integer
     Private Unexpected As String
     ''' <summary>The title and DragDropForm tooltip as the program showed them on starting.</summary>
     Friend StartTitle, StartTip As String
@@ -100,16 +100,16 @@ Friend Module Ui
         If Pending.Count > 0 AndAlso Pending.Peek.Fits(dialog) Then
             Dim answer = Pending.Dequeue()
             Answered.Add(dialog)
-            WaitedTicks = 0
+            WaitedChecks = 0
             Dim text = dialog.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
             If text IsNot Nothing Then Messages.Add(text.GetValue(dialog))
-            ' Posted, so that a dialog the answer opens runs its loop outside this tick.
+            ' Posted, so that a dialog the answer opens runs its loop outside this check.
             dialog.BeginInvoke(Sub() answer.Act(dialog))
         Else
-            WaitedTicks += 1
-            If WaitedTicks > 40 Then
+            WaitedChecks += 1
+            If WaitedChecks > 40 Then
                 Unexpected = "no answer for the dialog """ & dialog.Text & """"
-                WaitedTicks = 0
+                WaitedChecks = 0
                 dialog.Close()
             End If
         End If
