@@ -20,6 +20,8 @@ Friend Module Ui
     Private ReadOnly Answered As New HashSet(Of Form)
     ''' <summary>A control made on the program's thread before it starts, to run steps there.</summary>
     Private Marshal As Control
+    ''' <summary>Whether the program showed its windows, once it has been started.</summary>
+    Private Started As Boolean?
     Private WaitedChecks As Integer
     Private Unexpected As String
     ''' <summary>The title and DragDropForm tooltip as the program showed them on starting.</summary>
@@ -43,32 +45,34 @@ Friend Module Ui
     End Property
 
     Private Sub Start()
-        If Marshal IsNot Nothing Then Return
-        Dim program As New Thread(Sub()
-                                      Marshal = New Control
-                                      Marshal.CreateControl()
-                                      Global.Notepad____.My.MyApplication.Main(New String() {})
-                                  End Sub)
-        program.SetApartmentState(ApartmentState.STA)
-        program.IsBackground = True
-        program.Start()
-        ' Form1_Load ends by showing DragDropForm.
-        Do Until Application.OpenForms.OfType(Of DragDropForm).Any(Function(f) f.Visible)
-            Thread.Sleep(50)
-        Loop
-        Marshal.Invoke(Sub()
-                           StartTitle = Forms.Form1.Text
-                           StartTip = Forms.DragDropForm.ToolTip1.GetToolTip(Forms.DragDropForm)
-                       End Sub)
-        ' Looks for dialogs on the program's thread every 150 ms, in whatever loop it is running.
-        Dim answering As New Thread(Sub()
-                                        Do
-                                            Thread.Sleep(150)
-                                            Marshal.BeginInvoke(New Action(AddressOf AnswerDialog))
-                                        Loop
-                                    End Sub)
-        answering.IsBackground = True
-        answering.Start()
+        If Started Is Nothing Then
+            Dim program As New Thread(Sub()
+                                          Marshal = New Control
+                                          Marshal.CreateControl()
+                                          Global.Notepad____.My.MyApplication.Main(New String() {})
+                                      End Sub)
+            program.SetApartmentState(ApartmentState.STA)
+            program.IsBackground = True
+            program.Start()
+            ' Form1_Load ends by showing DragDropForm.
+            Started = SpinWait.SpinUntil(Function() Application.OpenForms.OfType(Of DragDropForm).Any(Function(f) f.Visible), 60000)
+            If Started Then
+                Marshal.Invoke(Sub()
+                                   StartTitle = Forms.Form1.Text
+                                   StartTip = Forms.DragDropForm.ToolTip1.GetToolTip(Forms.DragDropForm)
+                               End Sub)
+                ' Looks for dialogs on the program's thread every 150 ms, in whatever loop it is running.
+                Dim answering As New Thread(Sub()
+                                                Do
+                                                    Thread.Sleep(150)
+                                                    Marshal.BeginInvoke(New Action(AddressOf AnswerDialog))
+                                                Loop
+                                            End Sub)
+                answering.IsBackground = True
+                answering.Start()
+            End If
+        End If
+        Assert.True(Started, "the program did not start")
     End Sub
 
     ''' <summary>
