@@ -3,7 +3,7 @@ Public Class CompileTests
     Private Shared Function Compile(source As String, name As String, menu As Func(Of Form1, ToolStripMenuItem), ParamArray answers() As Ui.Answer) As String
         Dim file = Path.Combine(TempFolder(), name)
         NewDocument()
-        Run(Sub() Forms.Form1.MyTextBox.Text = source.Replace("OUT", file & ".out"))
+        Type(source.Replace("OUT", file & ".out"))
         Run(Sub() menu(Forms.Form1).PerformClick(), {ChooseFile(file)}.Concat(answers).ToArray)
         Return file
     End Function

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class EditTests
 
     Private Shared ReadOnly Property Box As RichTextBox
@@ -77,7 +75,7 @@ Public Class EditTests
         Return InDialog("Color", Sub(dialog)
                                      Dim all = dialog.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control))
                                      Click(all.Where(Function(c) c.GetType.Name = "SmallColorControl")(swatch))
-                                     dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                     FindButton(dialog, "OK").PerformClick()
                                  End Sub)
     End Function
 
@@ -85,7 +83,7 @@ Public Class EditTests
     Private Shared Function PickSize(size As String) As Ui.Answer
         Return InDialog("Font", Sub(dialog)
                                     dialog.Controls.OfType(Of ListBox).First(Function(l) l.Items.Contains(size)).SelectedItem = size
-                                    dialog.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                    FindButton(dialog, "OK").PerformClick()
                                 End Sub)
     End Function
 

@@ -4,22 +4,6 @@ Public Class FileTests
 
     Private Const Prompt = "这个文件没有保存, 要先保存吗?"
 
-    Private Shared Sub Type(text As String)
-        Run(Sub() Forms.Form1.MyTextBox.Text = text)
-    End Sub
-
-    Private Shared Function Title() As String
-        Dim result As String = Nothing
-        Run(Sub() result = Forms.Form1.Text)
-        Return result
-    End Function
-
-    Private Shared Function Text() As String
-        Dim result As String = Nothing
-        Run(Sub() result = Forms.Form1.MyTextBox.Text)
-        Return result
-    End Function
-
     <Fact>
     Sub NewAsksOnUnsavedWhereCancelKeepsNoDiscardsYesSaves()
         Dim file = Path.Combine(TempFolder(), "a.txt")

@@ -119,7 +119,7 @@ Friend Module Ui
         End If
     End Sub
 
-    Private Function FindButton(dialog As Form, text As String) As Button
+    Friend Function FindButton(dialog As Form, text As String) As Button
         Return dialog.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = text)
     End Function
 
@@ -158,11 +158,28 @@ Friend Module Ui
         target.GetType.GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {args.GetType}, Nothing).Invoke(target, {args})
     End Sub
 
+    ''' <summary>Types the document's whole text.</summary>
+    Friend Sub Type(text As String)
+        Run(Sub() Forms.Form1.MyTextBox.Text = text)
+    End Sub
+
+    ''' <summary>Form1's title.</summary>
+    Friend Function Title() As String
+        Dim result As String = Nothing
+        Run(Sub() result = Forms.Form1.Text)
+        Return result
+    End Function
+
+    ''' <summary>The document's text.</summary>
+    Friend Function Text() As String
+        Dim result As String = Nothing
+        Run(Sub() result = Forms.Form1.MyTextBox.Text)
+        Return result
+    End Function
+
     ''' <summary>Starts a fresh unnamed document, discarding what the last test left.</summary>
     Friend Sub NewDocument()
-        Start()
-        Dim unsaved As Boolean = Marshal.Invoke(Function() Forms.Form1.Text.Contains("* "))
-        Run(Sub() Forms.Form1.新建ToolStripMenuItem.PerformClick(), If(unsaved, {Press("No")}, {}))
+        Run(Sub() Forms.Form1.新建ToolStripMenuItem.PerformClick(), If(Title().Contains("* "), {Press("No")}, {}))
     End Sub
 
     ''' <summary>A new empty folder for the files a test writes.</summary>
