@@ -237,6 +237,13 @@ Public Class Form1
 
     End Sub
     ''' <summary>
+    ''' 关闭后释放托盘图标
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private Sub Form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        NotifyIcon1.Dispose()
+    End Sub
+    ''' <summary>
     ''' 初始化时高亮
     ''' </summary>
     ''' <remarks></remarks>

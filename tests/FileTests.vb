@@ -104,24 +104,30 @@ Public Class FileTests
     Sub ExitAndTrayExitAskOnUnsavedAndCancelKeepsTheWindow()
         NewDocument()
         Type("unsaved")
+        Dim iconDisposed = False
+        Run(Sub() AddHandler Forms.Form1.NotifyIcon1.Disposed, Sub() iconDisposed = True)
         Run(Sub() Forms.Form1.退出XToolStripMenuItem.PerformClick(), Press("Cancel"))
         Run(Sub() Forms.Form1.退出ToolStripMenuItem.PerformClick(), Press("Cancel"))
         Assert.Equal({Prompt}, Messages)
         Run(Sub() Assert.True(Forms.Form1.Visible AndAlso Not Forms.Form1.IsDisposed))
+        Assert.False(iconDisposed)
     End Sub
 
     <Fact>
-    Sub ClosingWithYesSavesAndWithNoDiscards()
+    Sub ClosingWithYesSavesAndWithNoDiscardsAndDisposesTheTrayIcon()
         Dim file = Path.Combine(TempFolder(), "closed.txt")
         For Each answers In {({Press("Yes"), ChooseFile(file)}), ({Press("No")})}
             Dim window As Form1 = Nothing
+            Dim iconDisposed = False
             Run(Sub()
                     window = New Form1
                     window.Show()
                     window.MyTextBox.Text = "bye"
+                    AddHandler window.NotifyIcon1.Disposed, Sub() iconDisposed = True
                 End Sub)
             Run(Sub() window.退出XToolStripMenuItem.PerformClick(), answers)
             Run(Sub() Assert.True(window.IsDisposed))
+            Assert.True(iconDisposed)
         Next
         Assert.Equal("bye", IO.File.ReadAllText(file))
     End Sub
