@@ -184,7 +184,7 @@ Public Class Form1
     Private Sub 模板ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 模板ToolStripMenuItem.Click
         Dim str As New Text.StringBuilder
         str.AppendLine("using System;")
-        str.AppendLine("using Microsoft.Runtime;")
+        str.AppendLine("using System.Runtime;")
         str.AppendLine()
         str.AppendLine("class Class1")
         str.AppendLine("{")
@@ -227,6 +227,8 @@ Public Class Form1
             Select Case r
                 Case MsgBoxResult.Yes
                     保存SToolStripMenuItem_Click(sender, Nothing)
+                    ' A cancelled or refused save keeps the window open.
+                    If m_Saved = False Then e.Cancel = True
                 Case MsgBoxResult.Cancel
                     e.Cancel = True
             End Select
@@ -299,7 +301,7 @@ Public Class Form1
         str = Replace(str, vbLf, " ")
         For i As Integer = str.Length To 1 Step -1
             If Mid(str, i, 1) = " " Then Exit For
-            ret &= Mid(str, i, 1)
+            ret = Mid(str, i, 1) & ret
         Next
         Return ret
     End Function
@@ -374,10 +376,9 @@ Public Class Form1
         If SaveFileDialog1.Filter = "" Then SaveFileDialog1.Filter = m_DefaultFilter
         ' Only a new document asks for a name; after that, saving overwrites the same path.
         If m_FileName = "" Then
-            SaveFileDialog1.ShowDialog()
-            m_FileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() = DialogResult.OK Then m_FileName = SaveFileDialog1.FileName
         End If
-        ' No name chosen means nothing is written.
+        ' No name chosen, or the dialog cancelled, means nothing is written.
         If m_FileName = "" Then Exit Sub
 
         ToolStripStatusLabel1.Text = "正在保存..."
@@ -443,8 +444,8 @@ Public Class Form1
     Private Sub 另存为ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 另存为ToolStripMenuItem.Click
         SaveFileDialog1.Title = "另存为"
         If SaveFileDialog1.Filter = "" Then SaveFileDialog1.Filter = m_DefaultFilter
-        ' Always asks for a name, even if one is already set.
-        SaveFileDialog1.ShowDialog()
+        ' Always asks for a name, even if one is already set; Cancel writes nothing.
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If SaveFileDialog1.FileName = "" Then Exit Sub
         m_FileName = SaveFileDialog1.FileName
@@ -489,6 +490,7 @@ Public Class Form1
             Select Case r
                 Case MsgBoxResult.Yes
                     保存SToolStripMenuItem_Click(sender, Nothing)
+                    If m_Saved = False Then Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select
@@ -512,11 +514,12 @@ Public Class Form1
             Select Case r
                 Case MsgBoxResult.Yes
                     保存SToolStripMenuItem_Click(sender, Nothing)
+                    If m_Saved = False Then Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select
         End If
-        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If OpenFileDialog1.FileName = "" Then Exit Sub
         m_FileName = OpenFileDialog1.FileName
@@ -594,9 +597,9 @@ Public Class Form1
 
         Dim objBuilder As New System.Text.StringBuilder
 
-        ' Errors also holds warnings, so a warning-only build still returns text and callers will
-        ' not run the program.
-        If objResults.Errors.Count > 0 Then
+        ' Errors also holds warnings; they are listed only when there is an error, so a
+        ' warning-only build counts as a success and callers run the program.
+        If objResults.Errors.HasErrors Then
             Dim compileError As System.CodeDom.Compiler.CompilerError
             For Each compileError In objResults.Errors
                 objBuilder.AppendLine(compileError.ToString())
@@ -633,10 +636,10 @@ Public Class Form1
             If fs.Length >= 4 Then
                 byte4 = CByte(fs.ReadByte())
             End If
-            If byte1 = 254 And byte2 = 254 Then
+            If byte1 = 254 And byte2 = 255 Then
                 r = Encoding.BigEndianUnicode
             End If
-            If byte1 = 239 And byte2 = 239 Then
+            If byte1 = 239 And byte2 = 187 Then
                 r = Encoding.UTF8
             End If
             fs.Seek(origin, SeekOrigin.Begin)

@@ -32,8 +32,8 @@ Public Class SearchANDReplace
 
     Private Sub Button3_Click(sender As System.Object, e As System.EventArgs) Handles Button3.Click
 
-        If Form1.MyTextBox.SelectionLength = 0 Then
-            ' With nothing selected this click only finds; the next one replaces.
+        If Form1.MyTextBox.SelectionLength = 0 OrElse Form1.MyTextBox.SelectedText <> TextBox1.Text Then
+            ' Unless the search text is selected this click only finds; the next one replaces.
             Button1_Click(sender, Nothing)
         Else
             Form1.MyTextBox.SelectedText = TextBox2.Text

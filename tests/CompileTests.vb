@@ -16,10 +16,19 @@ Public Class CompileTests
     End Sub
 
     <Fact>
-    Sub CSharpIsCompiledAndRun()
-        Dim file = Compile("class Class1 { static void Main() { System.IO.File.WriteAllText(""OUT"", ""cs""); } }",
+    Sub CSharpIsCompiledAndRunDespiteWarnings()
+        Dim file = Compile("class Class1 { static void Main() { int unused; System.IO.File.WriteAllText(""OUT"", ""cs""); } }",
                            "hello.cs", Function(f) f.CCSharpToolStripMenuItem)
         Assert.Equal("cs", IO.File.ReadAllText(file & ".out"))
+    End Sub
+
+    <Fact>
+    Sub CSharpTemplateCompiles()
+        Dim file = Path.Combine(TempFolder(), "template.cs")
+        NewDocument()
+        Run(Sub() Forms.Form1.模板ToolStripMenuItem.PerformClick())
+        Run(Sub() Forms.Form1.CCSharpToolStripMenuItem.PerformClick(), ChooseFile(file))
+        Assert.True(IO.File.Exists(file & ".exe"))
     End Sub
 
     <Fact>

@@ -5,7 +5,7 @@ Public Class FileTests
     Private Const Prompt = "这个文件没有保存, 要先保存吗?"
 
     <Fact>
-    Sub NewAsksOnUnsavedWhereCancelKeepsNoDiscardsYesSaves()
+    Sub NewAsksOnUnsavedWhereCancelKeepsNoDiscardsYesSavesAndACancelledSaveKeeps()
         Dim file = Path.Combine(TempFolder(), "a.txt")
         NewDocument()
         Type("one")
@@ -13,6 +13,8 @@ Public Class FileTests
         Assert.Equal({Prompt}, Messages)
         Assert.Equal("one", Text())
         Assert.Equal("未命名 * - Notepad#", Title())
+        Run(Sub() Forms.Form1.新建ToolStripMenuItem.PerformClick(), Press("Yes"), Press("Cancel"))
+        Assert.Equal("one", Text())
 
         Run(Sub() Forms.Form1.新建ToolStripMenuItem.PerformClick(), Press("Yes"), ChooseFile(file))
         Assert.Equal("one", IO.File.ReadAllText(file))
@@ -34,8 +36,8 @@ Public Class FileTests
         Dim wide = Path.Combine(folder, "wide.txt")
         Dim rich = Path.Combine(folder, "rich.rtf")
         IO.File.WriteAllText(plain, "你好 Dim", New UTF8Encoding(False))
-        ' FE FE is GetEncoding's mark for big-endian UTF-16, so 00 41 reads as "A".
-        IO.File.WriteAllBytes(wide, {&HFE, &HFE, 0, &H41})
+        ' FE FF marks big-endian UTF-16, so 00 41 reads as "A".
+        IO.File.WriteAllBytes(wide, {&HFE, &HFF, 0, &H41})
         IO.File.WriteAllText(rich, "{\rtf1\ansi hello \b rich\b0}")
         NewDocument()
 
@@ -43,7 +45,7 @@ Public Class FileTests
         Assert.Equal("你好 Dim", Text())
         Assert.Equal(plain & " - Notepad#", Title())
         Run(Sub() Forms.Form1.打开OToolStripMenuItem.PerformClick(), ChooseFile(wide))
-        Assert.Equal(ChrW(&HFEFE) & "A", Text())
+        Assert.Equal("A", Text())
         Run(Sub() Forms.Form1.打开OToolStripMenuItem.PerformClick(), ChooseFile(rich))
         Assert.Equal("hello rich", Text().TrimEnd())
         Assert.Equal(rich & " - Notepad#", Title())
@@ -51,15 +53,21 @@ Public Class FileTests
 
     <Fact>
     Sub OpenAsksFirstWhenUnsavedAndCancelKeepsTheDocument()
+        Dim file = Path.Combine(TempFolder(), "opened.txt")
+        IO.File.WriteAllText(file, "opened")
+        NewDocument()
+        Run(Sub() Forms.Form1.打开OToolStripMenuItem.PerformClick(), ChooseFile(file))
         NewDocument()
         Type("keep")
         Run(Sub() Forms.Form1.打开OToolStripMenuItem.PerformClick(), Press("Cancel"))
         Assert.Equal({Prompt}, Messages)
+        Run(Sub() Forms.Form1.打开OToolStripMenuItem.PerformClick(), Press("Yes"), Press("Cancel"))
+        Run(Sub() Forms.Form1.打开OToolStripMenuItem.PerformClick(), Press("No"), Press("Cancel"))
         Assert.Equal("keep", Text())
     End Sub
 
     <Fact>
-    Sub SaveWritesByExtension()
+    Sub SaveWritesByExtensionAndACancelledDialogWritesNothing()
         Dim folder = TempFolder()
         NewDocument()
         Type("a" & vbLf & "b" & vbCrLf & "c")
@@ -74,6 +82,14 @@ Public Class FileTests
         Dim crlf = Encoding.Default.GetBytes("a" & vbCrLf & "b" & vbCrLf & "c")
         Assert.Equal(Encoding.Default.GetPreamble.Concat(crlf), IO.File.ReadAllBytes(bat))
         Assert.Equal(bat & " - Notepad#", Title())
+        Type("not saved")
+        Run(Sub() Forms.Form1.另存为ToolStripMenuItem.PerformClick(), Press("Cancel"))
+        NewDocument()
+        Type("not saved")
+        Run(Sub() Forms.Form1.保存SToolStripMenuItem.PerformClick(), Press("Cancel"))
+        Assert.Equal("未命名 * - Notepad#", Title())
+        Assert.Equal(Encoding.Default.GetPreamble.Concat(crlf), IO.File.ReadAllBytes(bat))
+        Type("a" & vbLf & "b" & vbCrLf & "c")
 
         Dim rtf = Path.Combine(folder, "doc.rtf")
         Run(Sub() Forms.Form1.另存为ToolStripMenuItem.PerformClick(), ChooseFile(rtf))
@@ -101,7 +117,7 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Sub ExitAndTrayExitAskOnUnsavedAndCancelKeepsTheWindow()
+    Sub ExitAndTrayExitAskOnUnsavedAndCancelOrACancelledSaveKeepsTheWindow()
         NewDocument()
         Type("unsaved")
         Dim iconDisposed = False
@@ -111,6 +127,16 @@ Public Class FileTests
         Assert.Equal({Prompt}, Messages)
         Run(Sub() Assert.True(Forms.Form1.Visible AndAlso Not Forms.Form1.IsDisposed))
         Assert.False(iconDisposed)
+
+        Dim window As Form1 = Nothing
+        Run(Sub()
+                window = New Form1
+                window.Show()
+                window.MyTextBox.Text = "unsaved"
+            End Sub)
+        Run(Sub() window.退出XToolStripMenuItem.PerformClick(), Press("Yes"), Press("Cancel"))
+        Run(Sub() Assert.False(window.IsDisposed))
+        Run(Sub() window.退出XToolStripMenuItem.PerformClick(), Press("No"))
     End Sub
 
     <Fact>
