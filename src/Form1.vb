@@ -221,9 +221,8 @@ Public Class Form1
     ''' <remarks></remarks>
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         If m_Saved = False Then
-            ' OkCancel (1) Or AbortRetryIgnore (2) is 3, the Yes/No/Cancel button set, so the
-            ' result is Yes, No or Cancel. No falls through and the form closes without saving.
-            Dim r As MsgBoxResult = MsgBox("这个文件没有保存, 要先保存吗?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question)
+            ' No falls through and the form closes without saving.
+            Dim r As MsgBoxResult = MsgBox("这个文件没有保存, 要先保存吗?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
             Select Case r
                 Case MsgBoxResult.Yes
                     保存SToolStripMenuItem_Click(sender, Nothing)
@@ -486,7 +485,7 @@ Public Class Form1
     Private Sub 新建ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 新建ToolStripMenuItem.Click
         If m_Saved = False Then
             ' Same Yes/No/Cancel prompt as on closing; No discards the current text.
-            Dim r As MsgBoxResult = MsgBox("这个文件没有保存, 要先保存吗?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question)
+            Dim r As MsgBoxResult = MsgBox("这个文件没有保存, 要先保存吗?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
             Select Case r
                 Case MsgBoxResult.Yes
                     保存SToolStripMenuItem_Click(sender, Nothing)
@@ -510,7 +509,7 @@ Public Class Form1
         OpenFileDialog1.Title = "打开"
         If OpenFileDialog1.Filter = "" Then OpenFileDialog1.Filter = m_DefaultFilter
         If m_Saved = False Then
-            Dim r As MsgBoxResult = MsgBox("这个文件没有保存, 要先保存吗?", MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Question)
+            Dim r As MsgBoxResult = MsgBox("这个文件没有保存, 要先保存吗?", MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question)
             Select Case r
                 Case MsgBoxResult.Yes
                     保存SToolStripMenuItem_Click(sender, Nothing)
