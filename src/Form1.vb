@@ -116,7 +116,7 @@ Public Class Form1
     ''' <remarks></remarks>
     Private Sub NotifyIcon1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
         ' Double-clicking the tray icon toggles the window, so it can be hidden and brought back.
-        Visible = Not visible
+        Visible = Not Visible
     End Sub
     ''' <summary>
     ''' 编译器(CS)
@@ -209,8 +209,8 @@ Public Class Form1
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub 关于AToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 关于AToolStripMenuItem.Click
-        Dim i As System.Version = Reflection.Assembly.GetExecutingAssembly.GetName.Version
-        MsgBox("Notepad#(Notepad Sharp) " & i.ToString & vbCrLf & _
+        Dim version As System.Version = Reflection.Assembly.GetExecutingAssembly.GetName.Version
+        MsgBox("Notepad#(Notepad Sharp) " & version.ToString & vbCrLf & _
                "Written by mivebex." & vbCrLf & _
                "http://blog.mivebex.example",
                MsgBoxStyle.Information, "关于本软件")
@@ -579,10 +579,10 @@ Public Class Form1
     Function CompileExecutable(ByVal sourceName As String, ByVal outputName As String, ByVal lang As String) As String
         ' lang is matched case-insensitively; anything but CS or VB returns a message instead of
         ' compiling.
-        Dim objCodePrivoder As System.CodeDom.Compiler.CodeDomProvider = Nothing
-        If lang.ToUpper = "CS" Then objCodePrivoder = System.CodeDom.Compiler.CodeDomProvider.CreateProvider("CSharp")
-        If lang.ToUpper = "VB" Then objCodePrivoder = System.CodeDom.Compiler.CodeDomProvider.CreateProvider("VisualBasic")
-        If (objCodePrivoder Is Nothing) Then Return "Provider is nothing."
+        Dim objCodeProvider As System.CodeDom.Compiler.CodeDomProvider = Nothing
+        If lang.ToUpper = "CS" Then objCodeProvider = System.CodeDom.Compiler.CodeDomProvider.CreateProvider("CSharp")
+        If lang.ToUpper = "VB" Then objCodeProvider = System.CodeDom.Compiler.CodeDomProvider.CreateProvider("VisualBasic")
+        If (objCodeProvider Is Nothing) Then Return "Provider is nothing."
 
         Dim objParams As New System.CodeDom.Compiler.CompilerParameters
         ' Writes an .exe to disk at outputName rather than loading it in memory.
@@ -592,7 +592,7 @@ Public Class Form1
         objParams.TreatWarningsAsErrors = False
 
         Dim objResults As System.CodeDom.Compiler.CompilerResults
-        objResults = objCodePrivoder.CompileAssemblyFromFile(objParams, sourceName)
+        objResults = objCodeProvider.CompileAssemblyFromFile(objParams, sourceName)
 
         Dim objBuilder As New System.Text.StringBuilder
 

@@ -4,13 +4,13 @@ Public Class SearchANDReplace
 
         ' InStr is 1-based and returns 0 on no match; start 4, length 3 searches from position 8,
         ' so repeat clicks step forward.
-        Dim num As Integer = InStr(Form1.MyTextBox.SelectionStart + Form1.MyTextBox.SelectionLength + 1, Form1.MyTextBox.Text, TextBox1.Text)
+        Dim position As Integer = InStr(Form1.MyTextBox.SelectionStart + Form1.MyTextBox.SelectionLength + 1, Form1.MyTextBox.Text, TextBox1.Text)
 
-        If num = 0 Then
+        If position = 0 Then
             MsgBox("没有找到 " & TextBox1.Text & " 。", MsgBoxStyle.Information, "查找\替换")
         Else
             ' Subtract 1 to turn InStr's position into Select's 0-based index.
-            Form1.MyTextBox.Select(num - 1, TextBox1.Text.Length)
+            Form1.MyTextBox.Select(position - 1, TextBox1.Text.Length)
             Form1.Focus()
         End If
 
@@ -18,12 +18,12 @@ Public Class SearchANDReplace
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
 
-        Dim num As Integer = InStr(1, Form1.MyTextBox.Text, TextBox1.Text)
+        Dim position As Integer = InStr(1, Form1.MyTextBox.Text, TextBox1.Text)
 
-        If num = 0 Then
+        If position = 0 Then
             MsgBox("没有找到 " & TextBox1.Text & " 。", MsgBoxStyle.Information, "查找\替换")
         Else
-            Form1.MyTextBox.Select(num - 1, TextBox1.Text.Length)
+            Form1.MyTextBox.Select(position - 1, TextBox1.Text.Length)
             Form1.Focus()
         End If
 
