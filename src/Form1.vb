@@ -622,12 +622,10 @@ Public Class Form1
             Dim byte2 As Byte = 0
             Dim byte3 As Byte = 0
             Dim byte4 As Byte = 0
-            Dim i As Integer
             ' The position is remembered and restored, though the stream is closed right after.
             Dim origin As Long = fs.Seek(0, SeekOrigin.Begin)
             fs.Seek(0, SeekOrigin.Begin)
-            i = fs.ReadByte()
-            byte1 = CByte(i)
+            byte1 = CByte(fs.ReadByte())
             byte2 = CByte(fs.ReadByte())
             If fs.Length >= 3 Then
                 byte3 = CByte(fs.ReadByte())
